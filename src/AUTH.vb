@@ -10,7 +10,7 @@ Public Class AUTH
     Dim AuthMode As String
     Dim UserType As String
 
-    Dim SettingsFile As String = "C:/Ultracore/System/Settings.yml"
+    Dim SettingsFile As String = "C:/Gallelin/System/Settings.yml"
 
     Private Sub AUTH_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Enter in any box reaches this handler. Any input that isn't the
@@ -225,7 +225,7 @@ Public Class AUTH
                 ' Index 2 is the third line of the settings file. A file with fewer than three
                 ' lines throws here, so the catch below shows the error, the main window does not
                 ' open, and this form stays visible.
-                SettingsFileLines(2) = "C:/Ultracore/Users/" & UID.Text
+                SettingsFileLines(2) = "C:/Gallelin/Users/" & UID.Text
                 ' The whole file is rewritten from the array, so every line except the third is
                 ' written back exactly as it was read.
                 File.WriteAllLines(SettingsFile, SettingsFileLines)

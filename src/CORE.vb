@@ -243,6 +243,8 @@ Public Class CORE
                 MyFileWriter_write3 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
                 MyFileWriter_write3.WriteLine("Theme file not found.")
                 MyFileWriter_write3.Close()
+
+                CreateTheme()
                 ErrorTag = "Fx06"
 
             End If
@@ -973,6 +975,12 @@ Public Class CORE
                     End If
 
                 End If
+
+            ElseIf RichTextBox1.Text = "/Atlantis" Then
+                If ConsoleLogging = "true" Then
+                    CheckClogFile()
+                End If
+                UnpackServer()
 
             Else
                 If ConsoleLogging = "true" Then

@@ -3,7 +3,7 @@ Public Class CORE_INSTALLER
     Dim BarWidth As String
     Dim AppWidth As String = "420"
     Dim Drive As String
-    Dim HelpDisk As String = "C:\Ultracore\Info\help.php"
+    Dim HelpDisk As String = "C:\Gallelin\Info\help.php"
     Dim CheckWebHelp As String = "http://fle.ee/f/ccHelp.php"
     Dim SplashOpacity As String
     Private Sub CORE_INSTALLER_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

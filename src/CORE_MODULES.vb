@@ -6,15 +6,15 @@ Public Class CORE_MODULES
     Dim mousex As Integer
     Dim mousey As Integer
 
-    Dim StatsModule As String = "C:/Ultracore/Modules/Stats.exe"
-    Dim ExtraUtilsModule As String = "C:/Ultracore/Modules/ExtraUtils.exe"
+    Dim StatsModule As String = "C:/Gallelin/Modules/Stats.exe"
+    Dim ExtraUtilsModule As String = "C:/Gallelin/Modules/ExtraUtils.exe"
     Dim AppMode As String = "Dev"
     Dim ModuleName As String = "Unknown"
-    Dim SettingsFile As String = "C:/Ultracore/System/Settings.yml"
-    Dim ModuleSettingsStats As String = "C:/Ultracore/Modules/Stats.yml"
-    Dim ModuleSettingsExtraUtils As String = "C:/Ultracore/Modules/ExtraUtils.yml"
-    Dim DefaultThemesFolder As String = "C:/Ultracore/Themes/Default"
-    Dim ThemesFolder As String = "C:/Ultracore/Themes/"
+    Dim SettingsFile As String = "C:/Gallelin/System/Settings.yml"
+    Dim ModuleSettingsStats As String = "C:/Gallelin/Modules/Stats.yml"
+    Dim ModuleSettingsExtraUtils As String = "C:/Gallelin/Modules/ExtraUtils.yml"
+    Dim DefaultThemesFolder As String = "C:/Gallelin/Themes/Default"
+    Dim ThemesFolder As String = "C:/Gallelin/Themes/"
     Dim LS As String = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
 
 
@@ -50,7 +50,7 @@ Public Class CORE_MODULES
             End If
             Btn_StatsModuleStartStop.Enabled = True
             Dim ModSettings() As String = IO.File.ReadAllLines(ModuleSettingsStats)
-            Title_StatsModuleVersion.Text = ModSettings(11)
+            Title_StatsModuleVersion.Text = ModSettings(5)
 
         Else
             Title_StatsModuleStatus.Text = "Not Installed"
@@ -71,7 +71,7 @@ Public Class CORE_MODULES
             End If
             Btn_ExtraUtilsModuleStartStop.Enabled = True
             Dim ModSettings() As String = IO.File.ReadAllLines(ModuleSettingsExtraUtils)
-            Title_ExtraUtilsModuleVersion.Text = ModSettings(11)
+            Title_ExtraUtilsModuleVersion.Text = ModSettings(5)
         Else
             Title_ExtraUtilsModuleStatus.Text = "Not Installed"
             Btn_ExtraUtilsModuleManage.Text = "Install"
@@ -127,7 +127,7 @@ Public Class CORE_MODULES
         If Btn_StatsModuleManage.Text = "Uninstall" Then
             Btn_StatsModuleStartStop.Enabled = True
             Dim ModSettings() As String = IO.File.ReadAllLines(ModuleSettingsStats)
-            Title_StatsModuleVersion.Text = ModSettings(11)
+            Title_StatsModuleVersion.Text = ModSettings(5)
 
             If Title_StatsModuleStatus.Text = "Running" Then
                 MsgBox("You have to stop the module to uninstall it.")
@@ -233,7 +233,7 @@ Public Class CORE_MODULES
         If Btn_ExtraUtilsModuleManage.Text = "Uninstall" Then
             Btn_ExtraUtilsModuleStartStop.Enabled = True
             Dim ModSettings() As String = IO.File.ReadAllLines(ModuleSettingsExtraUtils)
-            Title_ExtraUtilsModuleVersion.Text = ModSettings(11)
+            Title_ExtraUtilsModuleVersion.Text = ModSettings(5)
 
             If Title_ExtraUtilsModuleStatus.Text = "Running" Then
                 MsgBox("You have to stop the module to uninstall it.")

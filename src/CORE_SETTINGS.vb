@@ -5,8 +5,8 @@ Imports System.IO
 ''' name and auto-update are written straight into fixed lines of SettingsFile.
 ''' </summary>
 Public Class CORE_SETTINGS
-    Dim SettingsFile As String = "C:/Ultracore/System/Settings.yml"
-    Dim DefaultThemesFolder As String = "C:/Ultracore/Themes/Default"
+    Dim SettingsFile As String = "C:/Gallelin/System/Settings.yml"
+    Dim DefaultThemesFolder As String = "C:/Gallelin/Themes/Default"
     Dim AppMode As String = "Dev"
     Dim AppVersion As String = "1.0a"
     Dim drag As Boolean
@@ -19,10 +19,10 @@ Public Class CORE_SETTINGS
     Dim SelectedTheme As String = "Fr6g"
     ''' <summary>
     ''' Field initializers run once. This path is built from the first values,
-    ''' "C:/Ultracore/Themes/Default/Fr6g.yml", and does not follow later changes to SelectedTheme.
+    ''' "C:/Gallelin/Themes/Default/Fr6g.yml", and does not follow later changes to SelectedTheme.
     ''' </summary>
     Dim SetTheme As String = DefaultThemesFolder & "/" & SelectedTheme & ".yml"
-    Dim ThmBG As String = "C:/Ultracore/Themes/Default/bg_core.png"
+    Dim ThmBG As String = "C:/Gallelin/Themes/Default/bg_core.png"
 
     Private Sub CORE_SETTINGS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -33,9 +33,9 @@ Public Class CORE_SETTINGS
             ' With a working area 1920 wide and a width of 603, X is 960 - 301.5 = 658.5, which
             ' becomes 658.
             Me.Location = New Point((My.Computer.Screen.WorkingArea.Width / 2) - (Me.Width / 2), (My.Computer.Screen.WorkingArea.Height / 2) - (Me.Height / 2))
-            ' The theme list is the subfolder names under C:/Ultracore/Themes. It replaces the
+            ' The theme list is the subfolder names under C:/Gallelin/Themes. It replaces the
             ' designer's single "Default" item.
-            Dim themes = From dir As String In IO.Directory.GetDirectories("C:/Ultracore/Themes") Select Path.GetFileName(dir)
+            Dim themes = From dir As String In IO.Directory.GetDirectories("C:/Gallelin/Themes") Select Path.GetFileName(dir)
             ComboBox3.Items.Clear()
             ComboBox3.Items.AddRange(themes.ToArray())
             Dim theme As String = "MonkeyBusiness"
@@ -316,11 +316,11 @@ Public Class CORE_SETTINGS
                 MsgBox("[UAD] You dont have permission to overwrite Default design!")
             Else
                 SelectedTheme = ThemeName.Text.ToString()
-                If Not Directory.Exists("C:/Ultracore/Themes/" & ThemeName.Text.ToString()) Then
-                    Directory.CreateDirectory("C:/Ultracore/Themes/" & ThemeName.Text.ToString)
+                If Not Directory.Exists("C:/Gallelin/Themes/" & ThemeName.Text.ToString()) Then
+                    Directory.CreateDirectory("C:/Gallelin/Themes/" & ThemeName.Text.ToString)
                     ' The file is opened for appending. The folder was just created, so it starts
                     ' empty. Line order is BG, TBG, BBG, BBGh, T, BT, BTh. Alpha is not stored.
-                    Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("C:/Ultracore/Themes/" & ThemeName.Text.ToString & "/" & ThemeName.Text.ToString & ".yml", True)
+                    Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("C:/Gallelin/Themes/" & ThemeName.Text.ToString & "/" & ThemeName.Text.ToString & ".yml", True)
                     objWriter.WriteLine(CPre_BG.BackColor.R.ToString() & LS & CPre_BG.BackColor.G.ToString() & LS & CPre_BG.BackColor.B.ToString())
                     objWriter.WriteLine(CPre_TBG.BackColor.R.ToString() & LS & CPre_TBG.BackColor.G.ToString() & LS & CPre_TBG.BackColor.B.ToString())
                     objWriter.WriteLine(CPre_BBG.BackColor.R.ToString() & LS & CPre_BBG.BackColor.G.ToString() & LS & CPre_BBG.BackColor.B.ToString())
@@ -329,16 +329,16 @@ Public Class CORE_SETTINGS
                     objWriter.WriteLine(CPre_BT.BackColor.R.ToString() & LS & CPre_BT.BackColor.G.ToString() & LS & CPre_BT.BackColor.B.ToString())
                     objWriter.WriteLine(CPre_BTh.BackColor.R.ToString() & LS & CPre_BTh.BackColor.G.ToString() & LS & CPre_BTh.BackColor.B.ToString())
 
-                    ' The opacity uses a comma decimal mark whatever the culture. With no
-                    ' transparency selected, this line is left out and the file has seven lines.
+                    ' The opacity uses the current culture's decimal mark, as LoadTheme reads it. With
+                    ' no transparency selected, this line is left out and the file has seven lines.
                     If ComboBox2.SelectedIndex = 0 Then
                         objWriter.WriteLine("1")
                     ElseIf ComboBox2.SelectedIndex = 1 Then
-                        objWriter.WriteLine("0,95")
+                        objWriter.WriteLine(CStr(0.95))
                     ElseIf ComboBox2.SelectedIndex = 2 Then
-                        objWriter.WriteLine("0,9")
+                        objWriter.WriteLine(CStr(0.9))
                     ElseIf ComboBox2.SelectedIndex = 3 Then
-                        objWriter.WriteLine("0,85")
+                        objWriter.WriteLine(CStr(0.85))
                     End If
                     ' Closing flushes the text to disk.
                     objWriter.Close()
