@@ -2,6 +2,13 @@ Imports System.IO
 
 Public Class SettingsTests
 
+    ' A first start, then the Settings button.
+    Private Shared Function OpenSettings() As Global.pelmetro.CORE_SETTINGS
+        SignIn()
+        Forms.CORE_SETTINGS.Show()
+        Return Forms.CORE_SETTINGS
+    End Function
+
     <Fact>
     Public Sub SettingsListsTheThemeFolders()
         RunTest(Sub()
@@ -16,9 +23,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub LanguageIsSavedAndAppliedOnTheNextStart()
         RunTest(Sub()
-                    SignIn()
-                    Forms.CORE_SETTINGS.Show()
-                    Forms.CORE_SETTINGS.ComboBox1.SelectedIndex = 1
+                    OpenSettings().ComboBox1.SelectedIndex = 1
                     Assert.Equal("Language: Estonian", Lines("System/Settings.yml")(0))
                     Assert.Equal("Sätted", Forms.CORE.BtnSettings.Text)
                     Restart()
@@ -31,9 +36,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub SettingsChangeTheBarAndTheAccountShowsTheUser()
         RunTest(Sub()
-                    SignIn()
-                    Dim settings = Forms.CORE_SETTINGS
-                    settings.Show()
+                    Dim settings = OpenSettings()
                     settings.ComboBox2.SelectedIndex = 3
                     Assert.Equal(0.85, Forms.CORE.Opacity)
                     settings.ChkAlwaysTop.Checked = False
@@ -52,9 +55,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub ThemeSavedWithTransparencyComesBackWhenPicked()
         RunTest(Sub()
-                    SignIn()
-                    Dim settings = Forms.CORE_SETTINGS
-                    settings.Show()
+                    Dim settings = OpenSettings()
                     settings.ComboBox2.SelectedIndex = 2
                     settings.ThemeName.Text = "Glass"
                     settings.SaveTheme()
@@ -71,9 +72,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub SaveThemeRefusesAnEmptyNameAndDefault()
         RunTest(Sub()
-                    SignIn()
-                    Dim settings = Forms.CORE_SETTINGS
-                    settings.Show()
+                    Dim settings = OpenSettings()
                     settings.ThemeName.Text = ""
                     settings.SaveTheme()
                     settings.ThemeName.Text = "Default"
