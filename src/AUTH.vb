@@ -233,10 +233,11 @@ Public Class AUTH
                 UserType = "Admin"
             Else
                 ' Every other input, including an empty or short ID or password, takes this guest
-                ' path. The ID box is then overwritten with "Guest".
+                ' path. The ID box is first overwritten with "Guest", so that its TextChanged
+                ' handler does not overwrite the status set after it.
+                UID.Text = "Guest"
                 Status.Text = "UserType: Guest"
                 UserType = "Guest"
-                UID.Text = "Guest"
                 CORE.Show()
             End If
             ' Reached only when nothing above threw. The form is hidden rather than closed, so its

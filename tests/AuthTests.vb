@@ -16,6 +16,19 @@ Public Class AuthTests
     End Sub
 
     <Fact>
+    Public Sub GuestSignInAfterTypingAnIdKeepsTheUsersFolder()
+        RunTest(Sub()
+                    SignIn("abc")
+                    Assert.Equal("UserType: Guest", Forms.AUTH.Status.Text)
+                    Assert.Equal("C:/Gallelin/Users/Guest", Lines("System/Settings.yml")(2))
+                    Restart()
+                    SignIn()
+                    Assert.True(Forms.CORE.Visible)
+                    Assert.Empty(Messages)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TypingColoursTheFieldsAndTheLogToggles()
         RunTest(Sub()
                     Dim auth = Forms.AUTH
