@@ -31,6 +31,8 @@ Public Class CORE
     Dim ThmBGS$ = "C:/Gallelin/Themes/Default/bg_settings.png"
     Dim Server$ = "C:/Gallelin/Servers/AtlantisForever.rar"
     Dim ErrorTag$ = ""
+    ' The theme backgrounds still downloading; they are loaded once the last one has finished.
+    Dim ThemeDownloads% = 0
     ''' <summary>
     ''' The theme file writes each colour as R, G and B joined by this culture's list separator, and
     ''' ColorConverter reads it back with the same separator. A theme written under one culture may
@@ -166,6 +168,7 @@ Public Class CORE
             MsgBox("Please re-install program! Code: Fx00" & vbNewLine & "(" & ex.ToString & ")")
             AUTH.Close()
             Me.Close()
+            Exit Sub
         End Try
 
         ' ErrorTag is set only after each step succeeds. The message therefore names the last step
@@ -254,13 +257,15 @@ Public Class CORE
             If Not System.IO.File.Exists(ThmBG) Then
                 Dim client As New WebClient()
                 AddHandler client.DownloadFileCompleted, AddressOf client_DownloadCompleted_Theme
-                client.DownloadFileAsync(New Uri("http://themes.example/db/pelmetro/themes/bg_core.png"), ThmBG)
+                ThemeDownloads += 1
+                client.DownloadFileAsync(New Uri("http://themes.example/db/pelmetro/themes/bg_core.png"), ThmBG, ThmBG)
             End If
             '// Download settings BG
             If Not System.IO.File.Exists(ThmBGS) Then
                 Dim client As New WebClient()
                 AddHandler client.DownloadFileCompleted, AddressOf client_DownloadCompleted_Theme
-                client.DownloadFileAsync(New Uri("http://themes.example/db/pelmetro/themes/bg_settings.png"), ThmBGS)
+                ThemeDownloads += 1
+                client.DownloadFileAsync(New Uri("http://themes.example/db/pelmetro/themes/bg_settings.png"), ThmBGS, ThmBGS)
             End If
 
             '//Error catching
@@ -277,11 +282,15 @@ Public Class CORE
     End Sub
 
     ''' <summary>
-    ''' The handler loads both ThmBG and ThmBGS, so both files must exist whenever either download
-    ''' completes. WebClient raises this event on the UI thread when the download was started there,
-    ''' which is what lets it touch the controls.
+    ''' The handler loads both ThmBG and ThmBGS, so it waits until the last download has completed and
+    ''' both files have arrived. A failed download leaves an empty file, which is removed, so nothing
+    ''' is loaded from it. WebClient raises this event on the UI thread when the download was started
+    ''' there, which is what lets it touch the controls.
     ''' </summary>
     Private Sub client_DownloadCompleted_Theme(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        ThemeDownloads -= 1
+        If e.Error IsNot Nothing Then File.Delete(e.UserState)
+        If ThemeDownloads > 0 OrElse Not (File.Exists(ThmBG) AndAlso File.Exists(ThmBGS)) Then Exit Sub
         Me.BackgroundImage = Image.FromFile(ThmBG)
         CORE_SETTINGS.BackgroundImage = Image.FromFile(ThmBGS)
         BtnSettings.BackgroundImage = Image.FromFile(ThmBG)

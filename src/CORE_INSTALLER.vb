@@ -57,7 +57,7 @@ Public Class CORE_INSTALLER
         End If
         If BarWidth = "168" Then
             LoadedPercent = "40%"
-            LabelStatus.Text = "INFO " & LoadedPercent & " - " & "Failed to locate help files from " & Drive
+            LabelStatus.Text = "INFO " & LoadedPercent & " - " & "Located help file from " & Drive
         End If
         If BarWidth = "210" Then
             LoadedPercent = "50%"

@@ -37,7 +37,9 @@ Public Class CORE_MODULES
 
     Private Sub Check_Modules()
 
-        If My.Computer.FileSystem.FileExists(StatsModule) = True Then 'Check if Stats.exe exists, required for stats
+        If Btn_StatsModuleManage.Enabled = False Then
+            ' The download is still writing Stats.exe, so its progress stays shown.
+        ElseIf My.Computer.FileSystem.FileExists(StatsModule) = True Then 'Check if Stats.exe exists, required for stats
             Btn_StatsModuleManage.Text = "Uninstall"
             p = Process.GetProcessesByName("Stats")
 
@@ -59,7 +61,9 @@ Public Class CORE_MODULES
         End If
 
 
-        If My.Computer.FileSystem.FileExists(ExtraUtilsModule) = True Then 'Check if ExtraUtils.exe exists
+        If Btn_ExtraUtilsModuleManage.Enabled = False Then
+            ' The download is still writing ExtraUtils.exe, so its progress stays shown.
+        ElseIf My.Computer.FileSystem.FileExists(ExtraUtilsModule) = True Then 'Check if ExtraUtils.exe exists
             Btn_ExtraUtilsModuleManage.Text = "Uninstall"
             p2 = Process.GetProcessesByName("ExtraUtils")
             If p2.Count > 0 Then
@@ -304,9 +308,16 @@ Public Class CORE_MODULES
         Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
         Dim percentage As Double = bytesIn / totalBytes * 100
 
-        Title_StatsModuleStatus.Text = "Installing: " & Integer.Parse(Math.Truncate(percentage).ToString()) & "%"
+        If totalBytes > 0 Then Title_StatsModuleStatus.Text = "Installing: " & Integer.Parse(Math.Truncate(percentage).ToString()) & "%"
     End Sub
     Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        ' A failed download leaves an empty Stats.exe behind; it is removed and Install offered again.
+        If e.Error IsNot Nothing Then
+            IO.File.Delete(StatsModule)
+            Title_StatsModuleStatus.Text = "Not Installed"
+            Btn_StatsModuleManage.Enabled = True
+            Exit Sub
+        End If
         Btn_StatsModuleManage.Text = "Uninstall"
         Title_StatsModuleStatus.Text = "Installed"
         Btn_StatsModuleManage.Enabled = True
@@ -319,9 +330,16 @@ Public Class CORE_MODULES
         Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
         Dim percentage As Double = bytesIn / totalBytes * 100
 
-        Title_ExtraUtilsModuleStatus.Text = "Installing: " & Integer.Parse(Math.Truncate(percentage).ToString()) & "%"
+        If totalBytes > 0 Then Title_ExtraUtilsModuleStatus.Text = "Installing: " & Integer.Parse(Math.Truncate(percentage).ToString()) & "%"
     End Sub
     Private Sub clientExtraUtils_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        ' A failed download leaves an empty ExtraUtils.exe behind; it is removed and Install offered again.
+        If e.Error IsNot Nothing Then
+            IO.File.Delete(ExtraUtilsModule)
+            Title_ExtraUtilsModuleStatus.Text = "Not Installed"
+            Btn_ExtraUtilsModuleManage.Enabled = True
+            Exit Sub
+        End If
         Btn_ExtraUtilsModuleManage.Text = "Uninstall"
         Title_ExtraUtilsModuleStatus.Text = "Installed"
         Btn_ExtraUtilsModuleManage.Enabled = True

@@ -316,32 +316,34 @@ Public Class CORE_SETTINGS
                 MsgBox("[UAD] You dont have permission to overwrite Default design!")
             Else
                 SelectedTheme = ThemeName.Text.ToString()
-                If Not Directory.Exists("C:/Gallelin/Themes/" & ThemeName.Text.ToString()) Then
-                    Directory.CreateDirectory("C:/Gallelin/Themes/" & ThemeName.Text.ToString)
-                    ' The file is opened for appending. The folder was just created, so it starts
-                    ' empty. Line order is BG, TBG, BBG, BBGh, T, BT, BTh. Alpha is not stored.
-                    Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("C:/Gallelin/Themes/" & ThemeName.Text.ToString & "/" & ThemeName.Text.ToString & ".yml", True)
-                    objWriter.WriteLine(CPre_BG.BackColor.R.ToString() & LS & CPre_BG.BackColor.G.ToString() & LS & CPre_BG.BackColor.B.ToString())
-                    objWriter.WriteLine(CPre_TBG.BackColor.R.ToString() & LS & CPre_TBG.BackColor.G.ToString() & LS & CPre_TBG.BackColor.B.ToString())
-                    objWriter.WriteLine(CPre_BBG.BackColor.R.ToString() & LS & CPre_BBG.BackColor.G.ToString() & LS & CPre_BBG.BackColor.B.ToString())
-                    objWriter.WriteLine(CPre_BBGh.BackColor.R.ToString() & LS & CPre_BBGh.BackColor.G.ToString() & LS & CPre_BBGh.BackColor.B.ToString())
-                    objWriter.WriteLine(CPre_T.BackColor.R.ToString() & LS & CPre_T.BackColor.G.ToString() & LS & CPre_T.BackColor.B.ToString())
-                    objWriter.WriteLine(CPre_BT.BackColor.R.ToString() & LS & CPre_BT.BackColor.G.ToString() & LS & CPre_BT.BackColor.B.ToString())
-                    objWriter.WriteLine(CPre_BTh.BackColor.R.ToString() & LS & CPre_BTh.BackColor.G.ToString() & LS & CPre_BTh.BackColor.B.ToString())
+                ' A theme saved again under its name is written anew; only a new one joins the list.
+                Dim NewTheme As Boolean = Not Directory.Exists("C:/Gallelin/Themes/" & ThemeName.Text.ToString())
+                Directory.CreateDirectory("C:/Gallelin/Themes/" & ThemeName.Text.ToString)
+                ' The file is written from the start, so an existing theme takes the new colours.
+                ' Line order is BG, TBG, BBG, BBGh, T, BT, BTh. Alpha is not stored.
+                Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("C:/Gallelin/Themes/" & ThemeName.Text.ToString & "/" & ThemeName.Text.ToString & ".yml", False)
+                objWriter.WriteLine(CPre_BG.BackColor.R.ToString() & LS & CPre_BG.BackColor.G.ToString() & LS & CPre_BG.BackColor.B.ToString())
+                objWriter.WriteLine(CPre_TBG.BackColor.R.ToString() & LS & CPre_TBG.BackColor.G.ToString() & LS & CPre_TBG.BackColor.B.ToString())
+                objWriter.WriteLine(CPre_BBG.BackColor.R.ToString() & LS & CPre_BBG.BackColor.G.ToString() & LS & CPre_BBG.BackColor.B.ToString())
+                objWriter.WriteLine(CPre_BBGh.BackColor.R.ToString() & LS & CPre_BBGh.BackColor.G.ToString() & LS & CPre_BBGh.BackColor.B.ToString())
+                objWriter.WriteLine(CPre_T.BackColor.R.ToString() & LS & CPre_T.BackColor.G.ToString() & LS & CPre_T.BackColor.B.ToString())
+                objWriter.WriteLine(CPre_BT.BackColor.R.ToString() & LS & CPre_BT.BackColor.G.ToString() & LS & CPre_BT.BackColor.B.ToString())
+                objWriter.WriteLine(CPre_BTh.BackColor.R.ToString() & LS & CPre_BTh.BackColor.G.ToString() & LS & CPre_BTh.BackColor.B.ToString())
 
-                    ' The opacity uses the current culture's decimal mark, as LoadTheme reads it. With
-                    ' no transparency selected, this line is left out and the file has seven lines.
-                    If ComboBox2.SelectedIndex = 0 Then
-                        objWriter.WriteLine("1")
-                    ElseIf ComboBox2.SelectedIndex = 1 Then
-                        objWriter.WriteLine(CStr(0.95))
-                    ElseIf ComboBox2.SelectedIndex = 2 Then
-                        objWriter.WriteLine(CStr(0.9))
-                    ElseIf ComboBox2.SelectedIndex = 3 Then
-                        objWriter.WriteLine(CStr(0.85))
-                    End If
-                    ' Closing flushes the text to disk.
-                    objWriter.Close()
+                ' The opacity uses the current culture's decimal mark, as LoadTheme reads it. With
+                ' no transparency selected, this line is left out and the file has seven lines.
+                If ComboBox2.SelectedIndex = 0 Then
+                    objWriter.WriteLine("1")
+                ElseIf ComboBox2.SelectedIndex = 1 Then
+                    objWriter.WriteLine(CStr(0.95))
+                ElseIf ComboBox2.SelectedIndex = 2 Then
+                    objWriter.WriteLine(CStr(0.9))
+                ElseIf ComboBox2.SelectedIndex = 3 Then
+                    objWriter.WriteLine(CStr(0.85))
+                End If
+                ' Closing flushes the text to disk.
+                objWriter.Close()
+                If NewTheme Then
                     MsgBox("Your Theme was saved as " & SelectedTheme & ".yml")
                     Try
                         ' Items cannot be edited while a DataSource is set, so it is cleared
@@ -358,14 +360,13 @@ Public Class CORE_SETTINGS
                         MsgBox("Error selecting items in ComboBox3!")
                     End Try
                 Else
-                    ' For an existing folder, the theme file is left as it is. Only the settings
-                    ' line is rewritten.
+                    ' For an existing folder, the settings line is rewritten, and the name keeps its
+                    ' place in the list.
                     Dim readText As String() = File.ReadAllLines(SettingsFile)
                     readText(1) = "Theme: " & ThemeName.Text
                     File.WriteAllLines(SettingsFile, readText)
                     MsgBox("Your Theme was saved as " & ThemeName.Text.ToString() & ".yml")
                     ComboBox3.SelectedItem = ThemeName.Text.ToString()
-                    ComboBox3.SelectedIndex = 1
                 End If
             End If
         End If

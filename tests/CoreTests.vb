@@ -20,6 +20,18 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub FailedBackgroundDownloadsLeaveNoEmptyImage()
+        RunTest(Sub()
+                    Offline(Sub()
+                                SignIn()
+                                WaitFor(Function() Not File.Exists("C:/Gallelin/Themes/Default/bg_core.png") AndAlso Not File.Exists("C:/Gallelin/Themes/Default/bg_settings.png"))
+                            End Sub)
+                    Assert.True(Forms.CORE.Visible)
+                    Assert.Empty(Messages)
+                End Sub, downloads:=True)
+    End Sub
+
+    <Fact>
     Public Sub FirstStartMakesTheDefaultThemeThatLaterStartsApply()
         RunTest(Sub()
                     SignIn()

@@ -23,6 +23,17 @@ Public Class ModulesTests
     End Sub
 
     <Fact>
+    Public Sub FailedDownloadLeavesTheModuleNotInstalled()
+        RunTest(Sub()
+                    Offline(AddressOf InstallStats)
+                    Dim modules = Forms.CORE_MODULES
+                    Assert.False(File.Exists("C:/Gallelin/Modules/Stats.exe"))
+                    Assert.Equal("Not Installed", modules.Title_StatsModuleStatus.Text)
+                    Assert.Equal("Install", modules.Btn_StatsModuleManage.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StartRunsTheInstalledModule()
         RunTest(Sub()
                     InstallStats()

@@ -109,6 +109,18 @@ Friend Module Program
         Assert.True(condition(), "timed out")
     End Sub
 
+    ''' <summary>Runs the body with the servers out of reach, as when the network is down: nothing
+    ''' listens on port 1, so every download fails at once.</summary>
+    Friend Sub Offline(ByVal body As Action)
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1/")
+        Try
+            body()
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
     ''' <summary>Calls a form's private event handler, as a click or key press does.</summary>
     Friend Sub Raise(ByVal form As Form, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
         form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, If(e, EventArgs.Empty)})

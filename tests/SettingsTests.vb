@@ -70,6 +70,21 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub SavingUnderAnExistingNameRewritesThatTheme()
+        RunTest(Sub()
+                    Dim settings = OpenSettings()
+                    settings.ThemeName.Text = "Dark"
+                    settings.SaveTheme()
+                    settings.CPre_BG.BackColor = Color.FromArgb(128, 0, 0)
+                    settings.SaveTheme()
+                    Dim ls As String = Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
+                    Assert.Equal("128" & ls & "0" & ls & "0", Lines("Themes/Dark/Dark.yml")(0))
+                    Assert.Equal("Dark", settings.ComboBox3.SelectedItem)
+                    Assert.Equal("Theme: Dark", Lines("System/Settings.yml")(1))
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveThemeRefusesAnEmptyNameAndDefault()
         RunTest(Sub()
                     Dim settings = OpenSettings()
