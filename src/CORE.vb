@@ -472,19 +472,13 @@ Public Class CORE
     Public Sub ThemeLoader1()
         Dim LoadingVar$ = "Fr6g"
         Dim startupLines As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        MsgBox(modifiedInlineCode)
+        Dim themeName As String = Replace(startupLines(1), "Theme: ", "")
+        MsgBox(themeName)
     End Sub
     Public Sub LoadTheme()
         Dim startupLines As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        SelectedTheme = "C:/Gallelin/Themes/" & modifiedInlineCode & "/" & modifiedInlineCode & ".yml" '//Load or reload theme file
+        Dim themeName As String = Replace(startupLines(1), "Theme: ", "")
+        SelectedTheme = "C:/Gallelin/Themes/" & themeName & "/" & themeName & ".yml" '//Load or reload theme file
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SelectedTheme)
 
 
@@ -613,11 +607,8 @@ Public Class CORE
 
     Private Sub BtnSettings_MouseEnter(sender As Object, e As EventArgs) Handles BtnSettings.MouseEnter
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnSettings.BackColor = hoverColor
@@ -625,11 +616,8 @@ Public Class CORE
     End Sub
     Private Sub BtnSettings_MouseHover(sender As Object, e As EventArgs) Handles BtnSettings.MouseHover
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnSettings.BackColor = hoverColor
@@ -637,11 +625,8 @@ Public Class CORE
     End Sub
     Private Sub BtnSettings_MouseLeave(sender As Object, e As EventArgs) Handles BtnSettings.MouseLeave
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(2))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(5))
         BtnSettings.BackColor = hoverColor
@@ -650,11 +635,8 @@ Public Class CORE
 
     Private Sub BtnClose_MouseEnter(sender As Object, e As EventArgs) Handles BtnClose.MouseEnter
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnClose.BackColor = hoverColor
@@ -662,11 +644,8 @@ Public Class CORE
     End Sub
     Private Sub BtnClose_MouseHover(sender As Object, e As EventArgs) Handles BtnClose.MouseHover
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnClose.BackColor = hoverColor
@@ -674,11 +653,8 @@ Public Class CORE
     End Sub
     Private Sub BtnClose_MouseLeave(sender As Object, e As EventArgs) Handles BtnClose.MouseLeave
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(2))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(5))
         BtnClose.BackColor = hoverColor
@@ -696,11 +672,8 @@ Public Class CORE
     End Sub
     Private Sub BtnToTray_MouseEnter(sender As Object, e As EventArgs) Handles BtnToTray.MouseEnter
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnToTray.BackColor = hoverColor
@@ -708,11 +681,8 @@ Public Class CORE
     End Sub
     Private Sub BtnToTray_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnToTray.MouseHover
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnToTray.BackColor = hoverColor
@@ -720,11 +690,8 @@ Public Class CORE
     End Sub
     Private Sub BtnToTray_MouseLeave(sender As Object, e As EventArgs) Handles BtnToTray.MouseLeave
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(2))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(5))
         BtnToTray.BackColor = hoverColor
@@ -755,11 +722,8 @@ Public Class CORE
 
     Private Sub BtnModules_MouseEnter(sender As Object, e As EventArgs) Handles BtnModules.MouseEnter
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnModules.BackColor = hoverColor
@@ -767,11 +731,8 @@ Public Class CORE
     End Sub
     Private Sub BtnModules_MouseHover(sender As Object, e As EventArgs) Handles BtnModules.MouseHover
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnModules.BackColor = hoverColor
@@ -779,11 +740,8 @@ Public Class CORE
     End Sub
     Private Sub BtnModules_MouseLeave(sender As Object, e As EventArgs) Handles BtnModules.MouseLeave
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(2))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(5))
         BtnModules.BackColor = hoverColor
@@ -795,11 +753,8 @@ Public Class CORE
     End Sub
     Private Sub BtnDownloads_MouseEnter(sender As Object, e As EventArgs) Handles BtnDownloads.MouseEnter
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnDownloads.BackColor = hoverColor
@@ -807,11 +762,8 @@ Public Class CORE
     End Sub
     Private Sub BtnDownloads_MouseHover(sender As Object, e As EventArgs) Handles BtnDownloads.MouseHover
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(3))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(6))
         BtnDownloads.BackColor = hoverColor
@@ -819,11 +771,8 @@ Public Class CORE
     End Sub
     Private Sub BtnDownloads_MouseLeave(sender As Object, e As EventArgs) Handles BtnDownloads.MouseLeave
         Dim startupLines1 As String() = System.IO.File.ReadAllLines(SettingsFile)
-        Dim viiir As String = startupLines1(1)
-        Dim v As String = viiir.ToString
-        Dim modifiedInlineCode As String
-        modifiedInlineCode = Replace(v, "Theme: ", "")
-        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & modifiedInlineCode & "/" & modifiedInlineCode & ".yml")
+        Dim themeName As String = Replace(startupLines1(1), "Theme: ", "")
+        Dim startupLines As String() = System.IO.File.ReadAllLines(ThemesFolder & themeName & "/" & themeName & ".yml")
         Dim hoverColor As Color = New ColorConverter().ConvertFromString(startupLines(2))
         Dim hoverText As Color = New ColorConverter().ConvertFromString(startupLines(5))
         BtnDownloads.BackColor = hoverColor

@@ -40,10 +40,9 @@ Public Class CORE_SETTINGS
             ComboBox3.Items.AddRange(themes.ToArray())
             Dim theme As String = "MonkeyBusiness"
             Dim readText As String() = File.ReadAllLines(SettingsFile)
-            Dim tema = readText(1)
             ' "Theme: Dark" becomes "Dark", which matches a folder name listed above.
-            Dim convtheme = Replace(tema, "Theme: ", "")
-            ComboBox3.SelectedItem = convtheme
+            Dim themeName As String = Replace(readText(1), "Theme: ", "")
+            ComboBox3.SelectedItem = themeName
             CORE.LoadTheme()
         Else
             Me.Location = New Point(0, 0)
