@@ -177,11 +177,10 @@ Public Class CORE
         Try
 
             '//Create log
-            Dim stamp$ = String.Format("{0:dd.MM.yyyy}", DateTime.Now)
             ' The daily log is named from the day, month and four-digit year with no separators.
             ' Day 5 of month 3 gives "0503" followed by the year, so each day gets its own file.
-            Dim stamp2$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
-            Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp2 & ".yml")
+            Dim stamp$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
+            Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp & ".yml")
             '//Create startup file
             If File.Exists(LogfilePath) Then
 
@@ -469,8 +468,7 @@ Public Class CORE
 
     End Sub
 
-    Public Sub ThemeLoader1()
-        Dim LoadingVar$ = "Fr6g"
+    Public Sub ShowThemeName()
         Dim startupLines As String() = System.IO.File.ReadAllLines(SettingsFile)
         Dim themeName As String = Replace(startupLines(1), "Theme: ", "")
         MsgBox(themeName)
@@ -808,13 +806,11 @@ Public Class CORE
 
         If e.KeyChar = ControlChars.Cr Then
             Dim rtext$ = RichTextBox1.Text
-            Dim DefaultString$ = ("")
             ' The raw input is used as a file name under the Modules folder.
             Dim ModulesPath$ = (ModulesFolder & "/" & RichTextBox1.Text)
             ' Input is percent-encoded before it goes into the query. For example, "a b" becomes
             ' "a%20b".
             Dim test$ = "http://www.google.com/search?q=" & Uri.EscapeDataString(RichTextBox1.Text) & ""
-            Dim CmdStart$ = RichTextBox1.Text
             If RichTextBox1.Text = "/start Hello" Then
                 MsgBox("World")
             ElseIf RichTextBox1.Text = "/start" Then
@@ -890,9 +886,8 @@ Public Class CORE
                 If ConsoleLogging = "true" Then
                     CheckClogFile()
                 End If
-                Dim stamp$ = String.Format("{0:dd.MM.yyyy}", DateTime.Now)
-                Dim stamp2$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
-                Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp2 & ".yml")
+                Dim stamp$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
+                Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp & ".yml")
                 Process.Start(LogfilePath)
 
             ElseIf RichTextBox1.Text.StartsWith("/run ") Then
@@ -911,9 +906,8 @@ Public Class CORE
                 ' This only clears the log while console logging is on. The day's log is
                 ' overwritten with a single line rather than deleted.
                 If ConsoleLogging = "true" Then
-                    Dim stamp$ = String.Format("{0:dd.MM.yyyy}", DateTime.Now)
-                    Dim stamp2$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
-                    Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp2 & ".yml")
+                    Dim stamp$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
+                    Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp & ".yml")
                     If File.Exists(LogfilePath) Then
 
                         Dim CleanLog$ = "Cleared log file " & LogfilePath.ToString & vbNewLine
@@ -972,9 +966,8 @@ Public Class CORE
     ''' </summary>
     Public Sub CheckClogFile()
 
-        Dim stamp$ = String.Format("{0:dd.MM.yyyy}", DateTime.Now)
-        Dim stamp2$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
-        Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp2 & ".yml")
+        Dim stamp$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
+        Dim LogfilePath$ = ("C:/Gallelin/System/Logs/" & stamp & ".yml")
         If File.Exists(LogfilePath) Then
 
             Dim filter$ = RichTextBox1.Text

@@ -38,7 +38,6 @@ Public Class CORE_SETTINGS
             Dim themes = From dir As String In IO.Directory.GetDirectories("C:/Gallelin/Themes") Select Path.GetFileName(dir)
             ComboBox3.Items.Clear()
             ComboBox3.Items.AddRange(themes.ToArray())
-            Dim theme As String = "MonkeyBusiness"
             Dim readText As String() = File.ReadAllLines(SettingsFile)
             ' "Theme: Dark" becomes "Dark", which matches a folder name listed above.
             Dim themeName As String = Replace(readText(1), "Theme: ", "")
