@@ -10,8 +10,8 @@ Public Class CORE
     Dim Servers$ = "C:/Gallelin/Servers"
     Dim LogsFolder$ = "C:/Gallelin/System/Logs"
     Dim Atlantis$ = "C:/Gallelin/Servers/AtlantisForever"
-    Dim sum1$ = "?"
-    Dim sum2$ = "0"
+    Dim ResultCount$ = "?"
+    Dim ErrorCount$ = "0"
     Dim ThemesFolder$ = "C:/Gallelin/Themes/"
     Dim DefaultThemesFolder$ = "C:/Gallelin/Themes/Default"
     Dim SelectedTheme$ = ""
@@ -388,15 +388,14 @@ Public Class CORE
     ''' </summary>
     Public Sub LoadSettings()
 
-        Dim filepath$
-        filepath = My.Computer.FileSystem.ReadAllText(SettingsFile)
+        Dim settingsText$ = My.Computer.FileSystem.ReadAllText(SettingsFile)
 
         Dim mystamp$ = String.Format("{0:ddMMyyyy}", DateTime.Now)
         Dim myLogfilePath$ = ("C:/Gallelin/System/Logs/" & mystamp & ".yml")
 
 
         'LOADING LANGUAGE
-        If filepath.Contains("Language: English") Then
+        If settingsText.Contains("Language: English") Then
             Dim MyFileWriter_write8 As System.IO.StreamWriter
             MyFileWriter_write8 = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
             MyFileWriter_write8.WriteLine("Language: English.")
@@ -409,7 +408,7 @@ Public Class CORE
             BtnModules.Text = "Modules"
             BtnDownloads.Text = "Downloads"
 
-        ElseIf filepath.Contains("Language: Estonian") Then
+        ElseIf settingsText.Contains("Language: Estonian") Then
             Dim MyFileWriter_write6 As System.IO.StreamWriter
             MyFileWriter_write6 = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
             MyFileWriter_write6.WriteLine("Language: Estonian.")
@@ -419,7 +418,7 @@ Public Class CORE
             BtnModules.Text = "Moodulid"
             BtnDownloads.Text = "Allalaadimised"
 
-        ElseIf filepath.Contains("Language: Russian") Then
+        ElseIf settingsText.Contains("Language: Russian") Then
             Dim MyFileWriter_write7 As System.IO.StreamWriter
             MyFileWriter_write7 = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
             MyFileWriter_write7.WriteLine("Language: Russian.")
@@ -435,7 +434,7 @@ Public Class CORE
 
 
         'LOADING THEME
-        If filepath.Contains("Theme: Default") Then
+        If settingsText.Contains("Theme: Default") Then
             SelectedTheme = (DefaultThemesFolder & "/Default.yml")
         End If
 
@@ -443,7 +442,7 @@ Public Class CORE
 
 
         ' Any AutoUpdate value other than exactly "Enabled" unchecks the box.
-        If filepath.Contains("AutoUpdate: Enabled") Then
+        If settingsText.Contains("AutoUpdate: Enabled") Then
             CORE_SETTINGS.AutoUpdate.CheckState = CheckState.Checked
         Else
             CORE_SETTINGS.AutoUpdate.CheckState = CheckState.Unchecked
@@ -810,7 +809,7 @@ Public Class CORE
             Dim ModulesPath$ = (ModulesFolder & "/" & RichTextBox1.Text)
             ' Input is percent-encoded before it goes into the query. For example, "a b" becomes
             ' "a%20b".
-            Dim test$ = "http://www.google.com/search?q=" & Uri.EscapeDataString(RichTextBox1.Text) & ""
+            Dim SearchUrl$ = "http://www.google.com/search?q=" & Uri.EscapeDataString(RichTextBox1.Text)
             If RichTextBox1.Text = "/start Hello" Then
                 MsgBox("World")
             ElseIf RichTextBox1.Text = "/start" Then
@@ -821,11 +820,8 @@ Public Class CORE
                 CORE_INSTALLER.Show()
                 CORE_INSTALLER.Opacity = 1
                 CORE_INSTALLER.BtnExit.Visible = True
-                Dim ply2$ = ""
-                ' Moves the installer 52 pixels down through a string, which converts back to an
-                ' Integer in the Point. A Y of 100 becomes 152.
-                ply2$ = CORE_INSTALLER.Location.Y + 52
-                CORE_INSTALLER.Location = New Point(CORE_INSTALLER.Location.X, ply2$)
+                ' Moves the installer 52 pixels down. A Y of 100 becomes 152.
+                CORE_INSTALLER.Location = New Point(CORE_INSTALLER.Location.X, CORE_INSTALLER.Location.Y + 52)
                 CORE_INSTALLER.Height = 422
                 CORE_INSTALLER.Loadbar.Visible = False
                 CORE_INSTALLER.LoadbarBG.Visible = False
@@ -948,8 +944,8 @@ Public Class CORE
                 End If
                 RichTextBox1.Text = "Establishing connection with network..."
                 RichTextBox1.Text = "Checking from network..."
-                Process.Start(test)
-                RichTextBox1.Text = "Done with [" & sum1 & "] results and [" & sum2 & "] errors..."
+                Process.Start(SearchUrl)
+                RichTextBox1.Text = "Done with [" & ResultCount & "] results and [" & ErrorCount & "] errors..."
                 ' Handled is set only in this branch, so the other commands leave the Enter key to
                 ' the box.
                 e.Handled = True
@@ -1005,7 +1001,8 @@ Public Class CORE
 
 
     ''' <summary>
-    ''' Each string must match the text set elsewhere exactly, including the sum1 and sum2 values.
+    ''' Each string must match the text set elsewhere exactly, including the ResultCount and ErrorCount
+    ''' values.
     ''' Otherwise clicking leaves the old text in the box.
     ''' </summary>
     Private Sub RichTextBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles RichTextBox1.MouseClick
@@ -1013,7 +1010,7 @@ Public Class CORE
             RichTextBox1.Text = ""
         End If
 
-        If RichTextBox1.Text = ("Done with [" & sum1 & "] results and [" & sum2 & "] errors...") Then
+        If RichTextBox1.Text = ("Done with [" & ResultCount & "] results and [" & ErrorCount & "] errors...") Then
             RichTextBox1.Text = ""
         End If
 
@@ -1033,20 +1030,15 @@ Public Class CORE
     ''' only while the text is exactly "/" or a listed command.
     ''' </summary>
     Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles RichTextBox1.TextChanged
-        Dim color1 As Color = New Color
-        color1 = Color.Blue
-        Dim color2 As Color = New Color
+        Dim CommandColor As Color = Color.Blue
         ' An alpha of 1 makes this colour almost fully transparent.
-        color2 = Color.FromArgb(1, 0, 255, 255)
-        Dim color3 As Color = New Color
-        color3 = Color.FromArgb(32, 32, 32)
-        Dim color4 As Color = New Color
-        color4 = Color.Silver
-        Dim color5 As Color = New Color
-        color5 = SystemColors.ControlDarkDark
+        Dim AtlantisColor As Color = Color.FromArgb(1, 0, 255, 255)
+        Dim AtlantisBack As Color = Color.FromArgb(32, 32, 32)
+        Dim PlainBack As Color = Color.Silver
+        Dim PlainColor As Color = SystemColors.ControlDarkDark
 
         If RichTextBox1.Text = "/relocate" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/" Then
             CORE_COMMANDLIST.Visible = True
             CORE_COMMANDLIST.TopMost = True
@@ -1054,25 +1046,25 @@ Public Class CORE
             Me.Focus()
             RichTextBox1.Select()
         ElseIf RichTextBox1.Text = "/applist" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/hello" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/help" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/clt" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/readlog" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/clearlog" Then
-            RichTextBox1.ForeColor = color1
+            RichTextBox1.ForeColor = CommandColor
         ElseIf RichTextBox1.Text = "/Atlantis" Then
             ' Only "/Atlantis" changes the back colour. The other commands keep it until unmatched
             ' text resets it.
-            RichTextBox1.ForeColor = color2
-            RichTextBox1.BackColor = color3
+            RichTextBox1.ForeColor = AtlantisColor
+            RichTextBox1.BackColor = AtlantisBack
         Else
-            RichTextBox1.BackColor = color4
-            RichTextBox1.ForeColor = color5
+            RichTextBox1.BackColor = PlainBack
+            RichTextBox1.ForeColor = PlainColor
             CORE_COMMANDLIST.Visible = False
         End If
 
