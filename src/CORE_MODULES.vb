@@ -1,7 +1,7 @@
 Public Class CORE_MODULES
 
-    Dim p As Process()
-    Dim p2 As Process()
+    Dim StatsProcesses As Process()
+    Dim ExtraUtilsProcesses As Process()
     Dim drag As Boolean
     Dim mousex As Integer
     Dim mousey As Integer
@@ -41,9 +41,9 @@ Public Class CORE_MODULES
             ' The download is still writing Stats.exe, so its progress stays shown.
         ElseIf My.Computer.FileSystem.FileExists(StatsModule) = True Then 'Check if Stats.exe exists, required for stats
             Btn_StatsModuleManage.Text = "Uninstall"
-            p = Process.GetProcessesByName("Stats")
+            StatsProcesses = Process.GetProcessesByName("Stats")
 
-            If p.Count > 0 Then
+            If StatsProcesses.Count > 0 Then
                 Title_StatsModuleStatus.Text = "Running"
                 Btn_StatsModuleStartStop.Text = "Stop"
             Else
@@ -65,8 +65,8 @@ Public Class CORE_MODULES
             ' The download is still writing ExtraUtils.exe, so its progress stays shown.
         ElseIf My.Computer.FileSystem.FileExists(ExtraUtilsModule) = True Then 'Check if ExtraUtils.exe exists
             Btn_ExtraUtilsModuleManage.Text = "Uninstall"
-            p2 = Process.GetProcessesByName("ExtraUtils")
-            If p2.Count > 0 Then
+            ExtraUtilsProcesses = Process.GetProcessesByName("ExtraUtils")
+            If ExtraUtilsProcesses.Count > 0 Then
                 Title_ExtraUtilsModuleStatus.Text = "Running"
                 Btn_ExtraUtilsModuleStartStop.Text = "Stop"
             Else
@@ -111,21 +111,21 @@ Public Class CORE_MODULES
             Dim StartupY As String = "2"
             Dim AutoloadStats As String = "False"
             Dim StartupExecute As String = "-"
-            Dim fs12 As System.IO.StreamWriter
-            fs12 = My.Computer.FileSystem.OpenTextFileWriter(ModuleSettingsStats, True)
-            fs12.WriteLine(BD.R.ToString & LS & BD.G.ToString & LS & BD.B.ToString)
-            fs12.WriteLine(BG1.R.ToString & LS & BG1.G.ToString & LS & BG1.B.ToString)
-            fs12.WriteLine(BG2.R.ToString & LS & BG2.G.ToString & LS & BG2.B.ToString)
-            fs12.WriteLine(Fgd2.R.ToString & LS & Fgd2.G.ToString & LS & Fgd2.B.ToString)
-            fs12.WriteLine(Fgd.R.ToString & LS & Fgd.G.ToString & LS & Fgd.B.ToString)
-            fs12.WriteLine(ModuleVersion)
-            fs12.WriteLine(StatsMode)
-            fs12.WriteLine(StatsUpdateSpeed)
-            fs12.WriteLine(StartupX)
-            fs12.WriteLine(StartupY)
-            fs12.WriteLine(AutoloadStats)
-            fs12.WriteLine(StartupExecute)
-            fs12.Close()
+            Dim ModuleWriter As System.IO.StreamWriter
+            ModuleWriter = My.Computer.FileSystem.OpenTextFileWriter(ModuleSettingsStats, True)
+            ModuleWriter.WriteLine(BD.R.ToString & LS & BD.G.ToString & LS & BD.B.ToString)
+            ModuleWriter.WriteLine(BG1.R.ToString & LS & BG1.G.ToString & LS & BG1.B.ToString)
+            ModuleWriter.WriteLine(BG2.R.ToString & LS & BG2.G.ToString & LS & BG2.B.ToString)
+            ModuleWriter.WriteLine(Fgd2.R.ToString & LS & Fgd2.G.ToString & LS & Fgd2.B.ToString)
+            ModuleWriter.WriteLine(Fgd.R.ToString & LS & Fgd.G.ToString & LS & Fgd.B.ToString)
+            ModuleWriter.WriteLine(ModuleVersion)
+            ModuleWriter.WriteLine(StatsMode)
+            ModuleWriter.WriteLine(StatsUpdateSpeed)
+            ModuleWriter.WriteLine(StartupX)
+            ModuleWriter.WriteLine(StartupY)
+            ModuleWriter.WriteLine(AutoloadStats)
+            ModuleWriter.WriteLine(StartupExecute)
+            ModuleWriter.Close()
         End If
 
         If Btn_StatsModuleManage.Text = "Uninstall" Then
@@ -161,10 +161,10 @@ Public Class CORE_MODULES
     Private Sub Btn_StatsModuleManage_MouseEnter(sender As Object, e As EventArgs) Handles Btn_StatsModuleManage.MouseEnter
         Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
         Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-        Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+        Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
         Btn_StatsModuleManage.BackColor = BG
         Btn_StatsModuleManage.ForeColor = BG2
     End Sub
@@ -172,10 +172,10 @@ Public Class CORE_MODULES
     Private Sub Btn_StatsModuleManage_MouseHover(sender As Object, e As EventArgs) Handles Btn_StatsModuleManage.MouseHover
         Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
         Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-        Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+        Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
         Btn_StatsModuleManage.BackColor = BG
         Btn_StatsModuleManage.ForeColor = BG2
     End Sub
@@ -183,10 +183,10 @@ Public Class CORE_MODULES
     Private Sub Btn_StatsModuleManage_MouseLeave(sender As Object, e As EventArgs) Handles Btn_StatsModuleManage.MouseLeave
         Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
         Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-        Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+        Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(2))
-        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
+        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(2))
+        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
         Btn_StatsModuleManage.BackColor = BG
         Btn_StatsModuleManage.ForeColor = BG2
     End Sub
@@ -217,21 +217,21 @@ Public Class CORE_MODULES
             Dim StartupY As String = "2"
             Dim AutoloadStats As String = "False"
             Dim StartupExecute As String = "-"
-            Dim fs12 As System.IO.StreamWriter
-            fs12 = My.Computer.FileSystem.OpenTextFileWriter(ModuleSettingsExtraUtils, True)
-            fs12.WriteLine(BD.R.ToString & LS & BD.G.ToString & LS & BD.B.ToString)
-            fs12.WriteLine(BG1.R.ToString & LS & BG1.G.ToString & LS & BG1.B.ToString)
-            fs12.WriteLine(BG2.R.ToString & LS & BG2.G.ToString & LS & BG2.B.ToString)
-            fs12.WriteLine(Fgd2.R.ToString & LS & Fgd2.G.ToString & LS & Fgd2.B.ToString)
-            fs12.WriteLine(Fgd.R.ToString & LS & Fgd.G.ToString & LS & Fgd.B.ToString)
-            fs12.WriteLine(ModuleVersion)
-            fs12.WriteLine(StatsMode)
-            fs12.WriteLine(StatsUpdateSpeed)
-            fs12.WriteLine(StartupX)
-            fs12.WriteLine(StartupY)
-            fs12.WriteLine(AutoloadStats)
-            fs12.WriteLine(StartupExecute)
-            fs12.Close()
+            Dim ModuleWriter As System.IO.StreamWriter
+            ModuleWriter = My.Computer.FileSystem.OpenTextFileWriter(ModuleSettingsExtraUtils, True)
+            ModuleWriter.WriteLine(BD.R.ToString & LS & BD.G.ToString & LS & BD.B.ToString)
+            ModuleWriter.WriteLine(BG1.R.ToString & LS & BG1.G.ToString & LS & BG1.B.ToString)
+            ModuleWriter.WriteLine(BG2.R.ToString & LS & BG2.G.ToString & LS & BG2.B.ToString)
+            ModuleWriter.WriteLine(Fgd2.R.ToString & LS & Fgd2.G.ToString & LS & Fgd2.B.ToString)
+            ModuleWriter.WriteLine(Fgd.R.ToString & LS & Fgd.G.ToString & LS & Fgd.B.ToString)
+            ModuleWriter.WriteLine(ModuleVersion)
+            ModuleWriter.WriteLine(StatsMode)
+            ModuleWriter.WriteLine(StatsUpdateSpeed)
+            ModuleWriter.WriteLine(StartupX)
+            ModuleWriter.WriteLine(StartupY)
+            ModuleWriter.WriteLine(AutoloadStats)
+            ModuleWriter.WriteLine(StartupExecute)
+            ModuleWriter.Close()
         End If
 
         If Btn_ExtraUtilsModuleManage.Text = "Uninstall" Then
@@ -268,10 +268,10 @@ Public Class CORE_MODULES
     Private Sub Btn_ExtraUtilsModuleManage_MouseEnter(sender As Object, e As EventArgs) Handles Btn_ExtraUtilsModuleManage.MouseEnter
         Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
         Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-        Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+        Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
         Btn_ExtraUtilsModuleManage.BackColor = BG
         Btn_ExtraUtilsModuleManage.ForeColor = BG2
     End Sub
@@ -279,10 +279,10 @@ Public Class CORE_MODULES
     Private Sub Btn_ExtraUtilsModuleManage_MouseHover(sender As Object, e As EventArgs) Handles Btn_ExtraUtilsModuleManage.MouseHover
         Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
         Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-        Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+        Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
         Btn_ExtraUtilsModuleManage.BackColor = BG
         Btn_ExtraUtilsModuleManage.ForeColor = BG2
     End Sub
@@ -290,10 +290,10 @@ Public Class CORE_MODULES
     Private Sub Btn_ExtraUtilsModuleManage_MouseLeave(sender As Object, e As EventArgs) Handles Btn_ExtraUtilsModuleManage.MouseLeave
         Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
         Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-        Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+        Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(2))
-        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
+        Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(2))
+        Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
         Btn_ExtraUtilsModuleManage.BackColor = BG
         Btn_ExtraUtilsModuleManage.ForeColor = BG2
     End Sub
@@ -304,11 +304,11 @@ Public Class CORE_MODULES
     End Sub
 
     Private Sub client_ProgressChanged(sender As Object, e As System.Net.DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
 
-        If totalBytes > 0 Then Title_StatsModuleStatus.Text = "Installing: " & Integer.Parse(Math.Truncate(percentage).ToString()) & "%"
+        If totalBytes > 0 Then Title_StatsModuleStatus.Text = "Installing: " & Math.Truncate(percentage) & "%"
     End Sub
     Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
         ' A failed download leaves an empty Stats.exe behind; it is removed and Install offered again.
@@ -326,11 +326,11 @@ Public Class CORE_MODULES
     End Sub
 
     Private Sub clientExtraUtils_ProgressChanged(sender As Object, e As System.Net.DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
 
-        If totalBytes > 0 Then Title_ExtraUtilsModuleStatus.Text = "Installing: " & Integer.Parse(Math.Truncate(percentage).ToString()) & "%"
+        If totalBytes > 0 Then Title_ExtraUtilsModuleStatus.Text = "Installing: " & Math.Truncate(percentage) & "%"
     End Sub
     Private Sub clientExtraUtils_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
         ' A failed download leaves an empty ExtraUtils.exe behind; it is removed and Install offered again.
@@ -356,8 +356,7 @@ Public Class CORE_MODULES
     Private Sub Btn_StatsModuleStartStop_Click(sender As Object, e As EventArgs) Handles Btn_StatsModuleStartStop.Click
         If Btn_StatsModuleStartStop.Text = "Start" Then
             If Title_StatsModuleStatus.Text = "Installed" Then
-                Dim ProcessRun As New Process
-                ProcessRun = Process.Start(StatsModule, "")
+                Process.Start(StatsModule, "")
             End If
             If Title_StatsModuleStatus.Text = "Not Installed" Then
             End If
@@ -372,10 +371,10 @@ Public Class CORE_MODULES
         If Btn_StatsModuleManage.Text = "Uninstall" Then
             Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
             Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-            Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+            Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
             Btn_StatsModuleStartStop.BackColor = BG
             Btn_StatsModuleStartStop.ForeColor = BG2
         End If
@@ -385,10 +384,10 @@ Public Class CORE_MODULES
         If Btn_StatsModuleManage.Text = "Uninstall" Then
             Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
             Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-            Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+            Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
             Btn_StatsModuleStartStop.BackColor = BG
             Btn_StatsModuleStartStop.ForeColor = BG2
         End If
@@ -398,10 +397,10 @@ Public Class CORE_MODULES
         If Btn_StatsModuleManage.Text = "Uninstall" Then
             Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
             Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-            Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+            Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(2))
-            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
+            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(2))
+            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
             Btn_StatsModuleStartStop.BackColor = BG
             Btn_StatsModuleStartStop.ForeColor = BG2
         End If
@@ -426,8 +425,7 @@ Public Class CORE_MODULES
     Private Sub Btn_ExtraUtilsModuleStartStop_Click(sender As Object, e As EventArgs) Handles Btn_ExtraUtilsModuleStartStop.Click
         If Btn_ExtraUtilsModuleStartStop.Text = "Start" Then
             If Title_ExtraUtilsModuleStatus.Text = "Installed" Then
-                Dim ProcessRun As New Process
-                ProcessRun = Process.Start(ExtraUtilsModule, "")
+                Process.Start(ExtraUtilsModule, "")
             End If
             If Title_ExtraUtilsModuleStatus.Text = "Not Installed" Then
             End If
@@ -442,10 +440,10 @@ Public Class CORE_MODULES
         If Btn_ExtraUtilsModuleManage.Text = "Uninstall" Then
             Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
             Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-            Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+            Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
             Btn_ExtraUtilsModuleStartStop.BackColor = BG
             Btn_ExtraUtilsModuleStartStop.ForeColor = BG2
         End If
@@ -455,10 +453,10 @@ Public Class CORE_MODULES
         If Btn_ExtraUtilsModuleManage.Text = "Uninstall" Then
             Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
             Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-            Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+            Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
-            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(6))
+            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
+            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(6))
             Btn_ExtraUtilsModuleStartStop.BackColor = BG
             Btn_ExtraUtilsModuleStartStop.ForeColor = BG2
         End If
@@ -468,10 +466,10 @@ Public Class CORE_MODULES
         If Btn_ExtraUtilsModuleManage.Text = "Uninstall" Then
             Dim ActualTheme() As String = System.IO.File.ReadAllLines(SettingsFile)
             Dim Theme As String = ActualTheme(1).Replace("Theme: ", "")
-            Dim ThemeBackup() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
+            Dim ThemeLines() As String = System.IO.File.ReadAllLines(ThemesFolder & Theme & "/" & Theme & ".yml")
 
-            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(2))
-            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeBackup(5))
+            Dim BG As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(2))
+            Dim BG2 As Color = New System.Drawing.ColorConverter().ConvertFromString(ThemeLines(5))
             Btn_ExtraUtilsModuleStartStop.BackColor = BG
             Btn_ExtraUtilsModuleStartStop.ForeColor = BG2
         End If
