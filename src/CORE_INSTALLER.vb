@@ -1,7 +1,7 @@
 Public Class CORE_INSTALLER
     Dim LoadedPercent As String = "0%"
-    Dim BarWidth As String
-    Dim AppWidth As String = "420"
+    Dim BarWidth As Integer
+    Dim AppWidth As Integer = 420
     Dim Drive As String
     Dim HelpDisk As String = "C:\Gallelin\Info\help.php"
     Dim CheckWebHelp As String = "http://fle.ee/f/ccHelp.php"
@@ -10,8 +10,8 @@ Public Class CORE_INSTALLER
         ' load stuff
         Me.Location += New Size(0, -200)
         ' Both start at zero so the first tick lands exactly on 42, the first step checked below.
-        BarWidth = "0"
-        Loadbar.Width = "0"
+        BarWidth = 0
+        Loadbar.Width = 0
         LoadedPercent = "00%"
         LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & BarWidth
         Drive = "Disk"
@@ -28,16 +28,14 @@ Public Class CORE_INSTALLER
     ''' background bar.
     ''' </summary>
     Public Sub LoadSec_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadSec.Tick
-        ' BarWidth is a string. VB converts it to a number for the sum and back again, so "42" +
-        ' 42 becomes "84" and the string comparisons below match.
         BarWidth = BarWidth + 42
         Loadbar.Width = BarWidth
-        If BarWidth = "42" Then
+        If BarWidth = 42 Then
             LoadedPercent = "10%"
             Loadbar.Width = BarWidth
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & "Locating help files from " & Drive
         End If
-        If BarWidth = "84" Then
+        If BarWidth = 84 Then
             ' The disk lookup runs only once, on the second tick, before the web attempt.
             If My.Computer.FileSystem.FileExists(HelpDisk) Then
                 LabelStatus.Text = "INFO " & LoadedPercent & " - " & "Located help file from " & Drive
@@ -49,37 +47,37 @@ Public Class CORE_INSTALLER
             ' From here on the status messages name the web as the source.
             Drive = "Web"
         End If
-        If BarWidth = "126" Then
+        If BarWidth = 126 Then
             LoadedPercent = "30%"
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & "Locating help files from " & Drive
             ' The web page is opened whatever the disk lookup found.
             HelpWeb()
         End If
-        If BarWidth = "168" Then
+        If BarWidth = 168 Then
             LoadedPercent = "40%"
             LabelStatus.Text = "INFO " & LoadedPercent & " - " & "Located help file from " & Drive
         End If
-        If BarWidth = "210" Then
+        If BarWidth = 210 Then
             LoadedPercent = "50%"
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & BarWidth
         End If
-        If BarWidth = "252" Then
+        If BarWidth = 252 Then
             LoadedPercent = "60%"
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & BarWidth
         End If
-        If BarWidth = "294" Then
+        If BarWidth = 294 Then
             LoadedPercent = "70%"
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & BarWidth
         End If
-        If BarWidth = "336" Then
+        If BarWidth = 336 Then
             LoadedPercent = "80%"
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & BarWidth
         End If
-        If BarWidth = "378" Then
+        If BarWidth = 378 Then
             LoadedPercent = "90%"
             LabelStatus.Text = "GETTING READY " & LoadedPercent & " - " & BarWidth
         End If
-        If BarWidth = "420" Then
+        If BarWidth = AppWidth Then
             LoadedPercent = "100%"
             LabelStatus.Text = "ALL READY " & LoadedPercent & " - " & BarWidth
             ' Fading starts only once the bar is full.
@@ -106,9 +104,8 @@ Public Class CORE_INSTALLER
         LabelAppInfo.Text = ""
     End Sub
     Private Sub FadeTick_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FadeTick.Tick
-        ' "0.1" is converted to a number, so each 200 ms step lowers the opacity by a tenth from
-        ' the 1.0 set at load.
-        Me.Opacity = Me.Opacity - "0.1"
+        ' Each 200 ms step lowers the opacity by a tenth from the 1.0 set at load.
+        Me.Opacity = Me.Opacity - 0.1
         If Me.Opacity = 0 Then
             FadeTick.Stop()
             ' Hide rather than Close, so the form object stays alive.
