@@ -313,13 +313,13 @@ Public Class CORE_SETTINGS
             If ThemeName.Text = "Default" Then
                 MsgBox("[UAD] You dont have permission to overwrite Default design!")
             Else
-                SelectedTheme = ThemeName.Text.ToString()
+                SelectedTheme = ThemeName.Text
                 ' A theme saved again under its name is written anew; only a new one joins the list.
-                Dim NewTheme As Boolean = Not Directory.Exists("C:/Gallelin/Themes/" & ThemeName.Text.ToString())
-                Directory.CreateDirectory("C:/Gallelin/Themes/" & ThemeName.Text.ToString)
+                Dim NewTheme As Boolean = Not Directory.Exists("C:/Gallelin/Themes/" & ThemeName.Text)
+                Directory.CreateDirectory("C:/Gallelin/Themes/" & ThemeName.Text)
                 ' The file is written from the start, so an existing theme takes the new colours.
                 ' Line order is BG, TBG, BBG, BBGh, T, BT, BTh. Alpha is not stored.
-                Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("C:/Gallelin/Themes/" & ThemeName.Text.ToString & "/" & ThemeName.Text.ToString & ".yml", False)
+                Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter("C:/Gallelin/Themes/" & ThemeName.Text & "/" & ThemeName.Text & ".yml", False)
                 objWriter.WriteLine(CPre_BG.BackColor.R.ToString() & LS & CPre_BG.BackColor.G.ToString() & LS & CPre_BG.BackColor.B.ToString())
                 objWriter.WriteLine(CPre_TBG.BackColor.R.ToString() & LS & CPre_TBG.BackColor.G.ToString() & LS & CPre_TBG.BackColor.B.ToString())
                 objWriter.WriteLine(CPre_BBG.BackColor.R.ToString() & LS & CPre_BBG.BackColor.G.ToString() & LS & CPre_BBG.BackColor.B.ToString())
@@ -348,12 +348,12 @@ Public Class CORE_SETTINGS
                         ' first. The new name goes to the top, and every other index shifts by
                         ' one.
                         ComboBox3.DataSource = Nothing
-                        ComboBox3.Items.Insert(0, ThemeName.Text.ToString())
+                        ComboBox3.Items.Insert(0, ThemeName.Text)
                     Catch ex As Exception
                         MsgBox("Error adding items to ComboBox3!" & ex.ToString())
                     End Try
                     Try
-                        ComboBox3.SelectedItem = ThemeName.Text.ToString()
+                        ComboBox3.SelectedItem = ThemeName.Text
                     Catch ex As Exception
                         MsgBox("Error selecting items in ComboBox3!")
                     End Try
@@ -363,15 +363,15 @@ Public Class CORE_SETTINGS
                     Dim readText As String() = File.ReadAllLines(SettingsFile)
                     readText(1) = "Theme: " & ThemeName.Text
                     File.WriteAllLines(SettingsFile, readText)
-                    MsgBox("Your Theme was saved as " & ThemeName.Text.ToString() & ".yml")
-                    ComboBox3.SelectedItem = ThemeName.Text.ToString()
+                    MsgBox("Your Theme was saved as " & ThemeName.Text & ".yml")
+                    ComboBox3.SelectedItem = ThemeName.Text
                 End If
             End If
         End If
     End Sub
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         Dim readText As String() = File.ReadAllLines(SettingsFile)
-        readText(1) = "Theme: " & ComboBox3.Text.ToString()
+        readText(1) = "Theme: " & ComboBox3.Text
         File.WriteAllLines(SettingsFile, readText)
         CORE.LoadTheme()
     End Sub
