@@ -184,10 +184,10 @@ Public Class CORE
             '//Create startup file
             If File.Exists(LogfilePath) Then
 
-                Dim MyFileWriter_write10 As System.IO.StreamWriter
-                MyFileWriter_write10 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                MyFileWriter_write10.WriteLine("Loaded log file.")
-                MyFileWriter_write10.Close()
+                Dim LogWriter As System.IO.StreamWriter
+                LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                LogWriter.WriteLine("Loaded log file.")
+                LogWriter.Close()
                 ErrorTag = "Fx01"
 
             Else
@@ -196,10 +196,10 @@ Public Class CORE
                 Dim fs As FileStream
                 fs = System.IO.File.Create(LogfilePath)
                 fs.Close()
-                Dim MyFileWriter_write9 As System.IO.StreamWriter
-                MyFileWriter_write9 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                MyFileWriter_write9.WriteLine("Created log file " & LogfilePath)
-                MyFileWriter_write9.Close()
+                Dim LogWriter As System.IO.StreamWriter
+                LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                LogWriter.WriteLine("Created log file " & LogfilePath)
+                LogWriter.Close()
                 ErrorTag = "Fx02"
 
             End If
@@ -209,19 +209,19 @@ Public Class CORE
 
             If File.Exists(SettingsFile) Then
 
-                Dim MyFileWriter_write6 As System.IO.StreamWriter
-                MyFileWriter_write6 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                MyFileWriter_write6.WriteLine("Found settings file.")
-                MyFileWriter_write6.Close()
+                Dim LogWriter As System.IO.StreamWriter
+                LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                LogWriter.WriteLine("Found settings file.")
+                LogWriter.Close()
                 LoadSettings()
                 ErrorTag = "Fx03"
 
             Else
                 'file doesn't exist
-                Dim MyFileWriter_write7 As System.IO.StreamWriter
-                MyFileWriter_write7 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                MyFileWriter_write7.WriteLine("Settings file not found.")
-                MyFileWriter_write7.Close()
+                Dim LogWriter As System.IO.StreamWriter
+                LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                LogWriter.WriteLine("Settings file not found.")
+                LogWriter.Close()
 
                 CreateSettings()
                 ErrorTag = "Fx04"
@@ -232,19 +232,19 @@ Public Class CORE
 
             If File.Exists(DefaultThemesFolder & "/Default.yml") Then
 
-                Dim MyFileWriter_write8 As System.IO.StreamWriter
-                MyFileWriter_write8 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                MyFileWriter_write8.WriteLine("Found theme file.")
-                MyFileWriter_write8.Close()
+                Dim LogWriter As System.IO.StreamWriter
+                LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                LogWriter.WriteLine("Found theme file.")
+                LogWriter.Close()
                 ErrorTag = "Fx05"
 
             Else
                 'file doesn't exist
 
-                Dim MyFileWriter_write3 As System.IO.StreamWriter
-                MyFileWriter_write3 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                MyFileWriter_write3.WriteLine("Theme file not found.")
-                MyFileWriter_write3.Close()
+                Dim LogWriter As System.IO.StreamWriter
+                LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                LogWriter.WriteLine("Theme file not found.")
+                LogWriter.Close()
 
                 CreateTheme()
                 ErrorTag = "Fx06"
@@ -311,25 +311,25 @@ Public Class CORE
         ' empty file.
         fs = System.IO.File.Create(SettingsFile)
         fs.Close()
-        Dim MyFileWriter_write2 As System.IO.StreamWriter
-        MyFileWriter_write2 = My.Computer.FileSystem.OpenTextFileWriter(SettingsFile, True)
+        Dim SettingsWriter As System.IO.StreamWriter
+        SettingsWriter = My.Computer.FileSystem.OpenTextFileWriter(SettingsFile, True)
 
-        MyFileWriter_write2.WriteLine("Language: English")
-        MyFileWriter_write2.WriteLine("Theme: Default")
+        SettingsWriter.WriteLine("Language: English")
+        SettingsWriter.WriteLine("Theme: Default")
         ' When the status is neither Admin nor Guest, no folder line is written and "AutoUpdate:
         ' Enabled" moves up to index 2.
         If AUTH.Status.Text = "UserType: Admin" Then
-            MyFileWriter_write2.WriteLine("C:/Gallelin/Users/Admin")
+            SettingsWriter.WriteLine("C:/Gallelin/Users/Admin")
         ElseIf AUTH.Status.Text = "UserType: Guest" Then
-            MyFileWriter_write2.WriteLine("C:/Gallelin/Users/Guest")
+            SettingsWriter.WriteLine("C:/Gallelin/Users/Guest")
         End If
-        MyFileWriter_write2.WriteLine("AutoUpdate: Enabled")
-        MyFileWriter_write2.Close()
-        Dim MyFileWriter_write1 As System.IO.StreamWriter
+        SettingsWriter.WriteLine("AutoUpdate: Enabled")
+        SettingsWriter.Close()
+        Dim LogWriter As System.IO.StreamWriter
         ' This line goes to log.yml, not to the daily log file that CheckLib writes.
-        MyFileWriter_write1 = My.Computer.FileSystem.OpenTextFileWriter(LogFile, True)
-        MyFileWriter_write1.WriteLine("Settings file created.")
-        MyFileWriter_write1.Close()
+        LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogFile, True)
+        LogWriter.WriteLine("Settings file created.")
+        LogWriter.Close()
     End Sub
 
     ''' <summary>
@@ -354,30 +354,30 @@ Public Class CORE
         Dim Opacity$ = "1"
 
         'Saving
-        Dim MyFileWriter_write1 As System.IO.StreamWriter
+        Dim ThemeWriter As System.IO.StreamWriter
         'The Colors
-        MyFileWriter_write1 = My.Computer.FileSystem.OpenTextFileWriter(DefaultThemesFolder & "/Default.yml", True)
+        ThemeWriter = My.Computer.FileSystem.OpenTextFileWriter(DefaultThemesFolder & "/Default.yml", True)
         ' Line order is the file format. LoadTheme reads index 0 as the back colour through index
         ' 6 as the text colour, so adding or reordering lines shifts every colour. With a ","
         ' separator, TextFont is written as "0,255,0".
-        MyFileWriter_write1.WriteLine(BackBG.R.ToString & LS & BackBG.G.ToString & LS & BackBG.B.ToString)
-        MyFileWriter_write1.WriteLine(GroupBackBG.R.ToString & LS & GroupBackBG.G.ToString & LS & GroupBackBG.B.ToString)
-        MyFileWriter_write1.WriteLine(ButtonBackBG.R.ToString & LS & ButtonBackBG.G.ToString & LS & ButtonBackBG.B.ToString)
-        MyFileWriter_write1.WriteLine(GroupTextBG.R.ToString & LS & GroupTextBG.G.ToString & LS & GroupTextBG.B.ToString)
-        MyFileWriter_write1.WriteLine(ButtonTextBG.R.ToString & LS & ButtonTextBG.G.ToString & LS & ButtonTextBG.B.ToString)
-        MyFileWriter_write1.WriteLine(TextBack.R.ToString & LS & TextBack.G.ToString & LS & TextBack.B.ToString)
-        MyFileWriter_write1.WriteLine(TextFont.R.ToString & LS & TextFont.G.ToString & LS & TextFont.B.ToString)
+        ThemeWriter.WriteLine(BackBG.R.ToString & LS & BackBG.G.ToString & LS & BackBG.B.ToString)
+        ThemeWriter.WriteLine(GroupBackBG.R.ToString & LS & GroupBackBG.G.ToString & LS & GroupBackBG.B.ToString)
+        ThemeWriter.WriteLine(ButtonBackBG.R.ToString & LS & ButtonBackBG.G.ToString & LS & ButtonBackBG.B.ToString)
+        ThemeWriter.WriteLine(GroupTextBG.R.ToString & LS & GroupTextBG.G.ToString & LS & GroupTextBG.B.ToString)
+        ThemeWriter.WriteLine(ButtonTextBG.R.ToString & LS & ButtonTextBG.G.ToString & LS & ButtonTextBG.B.ToString)
+        ThemeWriter.WriteLine(TextBack.R.ToString & LS & TextBack.G.ToString & LS & TextBack.B.ToString)
+        ThemeWriter.WriteLine(TextFont.R.ToString & LS & TextFont.G.ToString & LS & TextFont.B.ToString)
         ' Index 7 is opacity. It is written as the plain string "1", and LoadTheme assigns it
         ' straight to Form.Opacity.
-        MyFileWriter_write1.WriteLine(Opacity)
-        MyFileWriter_write1.Close()
+        ThemeWriter.WriteLine(Opacity)
+        ThemeWriter.Close()
 
         '//END
 
-        Dim MyFileWriter_write10 As System.IO.StreamWriter
-        MyFileWriter_write10 = My.Computer.FileSystem.OpenTextFileWriter(LogFile, True)
-        MyFileWriter_write10.WriteLine("Default theme created.")
-        MyFileWriter_write10.Close()
+        Dim LogWriter As System.IO.StreamWriter
+        LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogFile, True)
+        LogWriter.WriteLine("Default theme created.")
+        LogWriter.Close()
 
     End Sub
 
@@ -396,10 +396,10 @@ Public Class CORE
 
         'LOADING LANGUAGE
         If settingsText.Contains("Language: English") Then
-            Dim MyFileWriter_write8 As System.IO.StreamWriter
-            MyFileWriter_write8 = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
-            MyFileWriter_write8.WriteLine("Language: English.")
-            MyFileWriter_write8.Close()
+            Dim LogWriter As System.IO.StreamWriter
+            LogWriter = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
+            LogWriter.WriteLine("Language: English.")
+            LogWriter.Close()
             ' The ComboBox1 indexes 0, 1 and 2 stand for English, Estonian and Russian in that
             ' order. The settings form list must keep that order.
             CORE_SETTINGS.ComboBox1.SelectedIndex = 0
@@ -409,20 +409,20 @@ Public Class CORE
             BtnDownloads.Text = "Downloads"
 
         ElseIf settingsText.Contains("Language: Estonian") Then
-            Dim MyFileWriter_write6 As System.IO.StreamWriter
-            MyFileWriter_write6 = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
-            MyFileWriter_write6.WriteLine("Language: Estonian.")
-            MyFileWriter_write6.Close()
+            Dim LogWriter As System.IO.StreamWriter
+            LogWriter = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
+            LogWriter.WriteLine("Language: Estonian.")
+            LogWriter.Close()
             CORE_SETTINGS.ComboBox1.SelectedIndex = 1
             BtnSettings.Text = "Sätted"
             BtnModules.Text = "Moodulid"
             BtnDownloads.Text = "Allalaadimised"
 
         ElseIf settingsText.Contains("Language: Russian") Then
-            Dim MyFileWriter_write7 As System.IO.StreamWriter
-            MyFileWriter_write7 = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
-            MyFileWriter_write7.WriteLine("Language: Russian.")
-            MyFileWriter_write7.Close()
+            Dim LogWriter As System.IO.StreamWriter
+            LogWriter = My.Computer.FileSystem.OpenTextFileWriter(myLogfilePath, True)
+            LogWriter.WriteLine("Language: Russian.")
+            LogWriter.Close()
             CORE_SETTINGS.ComboBox1.SelectedIndex = 2
             BtnSettings.Text = "Настройки"
             BtnModules.Text = "Модули"
@@ -915,10 +915,10 @@ Public Class CORE
                         fs7 = System.IO.File.Create(LogfilePath)
                         fs7.Close()
                         Dim filter$ = RichTextBox1.Text
-                        Dim MyFileWriter_write1 As System.IO.StreamWriter
-                        MyFileWriter_write1 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-                        MyFileWriter_write1.WriteLine("Created log file " & LogfilePath & vbNewLine & filter$)
-                        MyFileWriter_write1.Close()
+                        Dim LogWriter As System.IO.StreamWriter
+                        LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+                        LogWriter.WriteLine("Created log file " & LogfilePath & vbNewLine & filter$)
+                        LogWriter.Close()
 
                     End If
 
@@ -975,10 +975,10 @@ Public Class CORE
             fs7 = System.IO.File.Create(LogfilePath)
             fs7.Close()
             Dim filter$ = RichTextBox1.Text
-            Dim MyFileWriter_write1 As System.IO.StreamWriter
-            MyFileWriter_write1 = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
-            MyFileWriter_write1.WriteLine("Created log file " & LogfilePath & vbNewLine & filter$)
-            MyFileWriter_write1.Close()
+            Dim LogWriter As System.IO.StreamWriter
+            LogWriter = My.Computer.FileSystem.OpenTextFileWriter(LogfilePath, True)
+            LogWriter.WriteLine("Created log file " & LogfilePath & vbNewLine & filter$)
+            LogWriter.Close()
 
         End If
 
